@@ -51,9 +51,9 @@ Namespace ASP
             Dim link As New HtmlLink()
             CType(link, IAttributeAccessor).SetAttribute("rel", "shortcut icon")
             CType(link, IAttributeAccessor).SetAttribute("type", "image/x-icon")
-            ' The "~" path is resolved against the application root. The script, stylesheet-less
-            ' "/" paths below point at the site root instead, which differs when the application
-            ' runs in a virtual directory.
+            ' The "~" path is resolved against the application root. The script and image paths
+            ' below start with "/" and point at the site root instead, which differs when the
+            ' application runs in a virtual directory.
             link.Href = "~/images/favicon.ico"
             Return link
         End Function
