@@ -69,8 +69,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control4() As HtmlTitle
-            Dim title As New HtmlTitle()
-            Return title
+            Return New HtmlTitle()
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -175,8 +174,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control7(ByVal ctrl As Global.Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Global.Telerik.Web.UI.AjaxUpdatedControl = __BuildControl__control8()
-            ctrl.Add(updated)
+            ctrl.Add(__BuildControl__control8())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -196,8 +194,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control10(ByVal ctrl As Global.Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Global.Telerik.Web.UI.AjaxUpdatedControl = __BuildControl__control11()
-            ctrl.Add(updated)
+            ctrl.Add(__BuildControl__control11())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -217,8 +214,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control13(ByVal ctrl As Global.Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Global.Telerik.Web.UI.AjaxUpdatedControl = __BuildControl__control14()
-            ctrl.Add(updated)
+            ctrl.Add(__BuildControl__control14())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -238,8 +234,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control16(ByVal ctrl As Global.Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Global.Telerik.Web.UI.AjaxUpdatedControl = __BuildControl__control17()
-            ctrl.Add(updated)
+            ctrl.Add(__BuildControl__control17())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -254,14 +249,10 @@ Namespace ASP
         Private Sub __BuildControl__control5(ByVal ctrl As Global.Telerik.Web.UI.AjaxSettingsCollection)
             ' Four triggers, the three timers and the logon button, each refresh only StatusLabel.
             ' Any other control changed during these callbacks is not sent back to the browser.
-            Dim timer1Setting As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control6()
-            ctrl.Add(timer1Setting)
-            Dim timer2Setting As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control9()
-            ctrl.Add(timer2Setting)
-            Dim timer3Setting As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control12()
-            ctrl.Add(timer3Setting)
-            Dim logonSetting As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control15()
-            ctrl.Add(logonSetting)
+            ctrl.Add(__BuildControl__control6())
+            ctrl.Add(__BuildControl__control9())
+            ctrl.Add(__BuildControl__control12())
+            ctrl.Add(__BuildControl__control15())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -352,9 +343,8 @@ Namespace ASP
             ' text of a parsed LiteralControl as its Text, so the label ends up as "Status:
             ' Awaiting Login".
             label.Text = ""
-            Dim parser As IParserAccessor
             label.Height = New Unit(15.0R, UnitType.Pixel)
-            parser = label
+            Dim parser As IParserAccessor = label
             parser.AddParsedSubObject(New LiteralControl("Status: Awaiting Login"))
             Return label
         End Function
